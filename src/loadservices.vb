@@ -103,7 +103,7 @@ Public Class loadservices
     ''' </summary>
     Private Sub GetServiceInfo()
         ' Each call appends to the collections and nothing here clears them, so a second call
-        ' lists every service twice.
+        ' lists every service twice; main.refreshservices makes a new instance for each refresh.
         Dim query As New SelectQuery("Win32_Service")
 
         Dim services As New ManagementObjectSearcher(query)

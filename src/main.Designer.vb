@@ -78,12 +78,12 @@ Partial Class main
         '
         'thename
         '
-        Me.thename.Text = "Display Name"
+        Me.thename.Text = "Service Name"
         Me.thename.Width = 220
         '
         'thesystename
         '
-        Me.thesystename.Text = "Service Name"
+        Me.thesystename.Text = "Display Name"
         Me.thesystename.Width = 381
         '
         'thestatus

@@ -22,6 +22,8 @@ Public Class main
         listevent.Items.Clear()
 
         Try
+            ' A fresh loadservices each time, as Initialize adds to its lists at every call.
+            _info = New loadservices
             _info.Initialize(loadservices.Initializers.GetAll)
 
             Dim services As ServiceController() = ServiceController.GetServices
@@ -57,17 +59,25 @@ Public Class main
     End Sub
 
 
-    Private Sub listevent_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.DoubleClick
+    Private Sub listevent_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.DoubleClick, AdditionalInfoToolStripMenuItem.Click
 
         Call Populate()
         description.Show()
 
     End Sub
+    Private Sub listevent_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles listevent.ColumnClick
+        ' A second click on the same header sorts the other way.
+        sortascending = Not (e.Column = sortcolumn And sortascending)
+        sortcolumn = e.Column
+        listevent.ListViewItemSorter = New loadservices(e.Column, sortascending)
+    End Sub
+    Private sortcolumn As Integer = -1
+    Private sortascending As Boolean
     Private Sub listevent_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.SelectedIndexChanged
     End Sub
     Public Sub Populate()
-        description.lbldisplayname.Text = "Display Name: " & listevent.SelectedItems(0).SubItems(0).Text
-        description.lblservicename.Text = "Service Name: " & listevent.SelectedItems(0).SubItems(1).Text
+        description.lbldisplayname.Text = "Display Name: " & listevent.SelectedItems(0).SubItems(1).Text
+        description.lblservicename.Text = "Service Name: " & listevent.SelectedItems(0).SubItems(0).Text
         description.lblstatus.Text = "Current Status: " & listevent.SelectedItems(0).SubItems(2).Text
         description.lblstartuptype.Text = "Startup Type: " & listevent.SelectedItems(0).SubItems(3).Text
         description.lblloggedon.Text = "Location: " & listevent.SelectedItems(0).SubItems(5).Text
