@@ -15,7 +15,7 @@ Public Class main
 
     End Sub
     Private _Collection As New Collection
-    Private _info As New loadservices
+    Private _info As loadservices
 
 
     Public Sub refreshservices()
