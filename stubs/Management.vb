@@ -83,11 +83,13 @@ Namespace Global.System.Management
 
         ''' <summary>
         ''' ChangeStartMode stores args(0) and returns 0 when it is a start mode; otherwise it
-        ''' changes nothing and returns 21, WMI's code for an invalid parameter.
+        ''' changes nothing and returns 21, WMI's code for an invalid parameter. For a user who isn't
+        ''' an administrator it changes nothing and returns 2, WMI's code for access denied.
         ''' </summary>
         Public Function InvokeMethod(ByVal methodName As String, ByVal args As Object()) As Object
             If methodName <> "ChangeStartMode" Then Throw New ManagementException("Method not found")
             If Array.IndexOf(New String() {"Boot", "System", "Automatic", "Manual", "Disabled"}, args(0)) < 0 Then Return 21UI
+            If Not ServiceTable.Administrator Then Return 2UI
             row(ServiceTable.StartMode) = args(0)
             ServiceTable.Change(row(ServiceTable.Name), ServiceTable.StartMode, args(0))
             Return 0UI

@@ -22,6 +22,16 @@ Namespace Global.WindowsHostStubs
             End Get
         End Property
 
+        ''' <summary>
+        ''' The service table is read-only to a user who isn't an administrator, as the service
+        ''' database is on Windows.
+        ''' </summary>
+        Friend ReadOnly Property Administrator() As Boolean
+            Get
+                Return Not File.GetAttributes(TablePath).HasFlag(FileAttributes.ReadOnly)
+            End Get
+        End Property
+
         Friend Function Read() As List(Of String())
             Dim rows As New List(Of String())
             For Each line As String In File.ReadAllLines(TablePath)

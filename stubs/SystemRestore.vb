@@ -18,9 +18,11 @@ Namespace Global
     Public Class SystemRestore
 
         ''' <summary>
-        ''' Saves the service table as it stands under the description; 0 means success.
+        ''' Saves the service table as it stands under the description; 0 means success. For a user
+        ''' who isn't an administrator it saves nothing and returns E_ACCESSDENIED.
         ''' </summary>
         Public Function CreateRestorePoint(ByVal Description As String, ByVal RestorePointType As Integer, ByVal EventType As Integer) As Integer
+            If Not ServiceTable.Administrator Then Return &H80070005
             File.Copy(ServiceTable.TablePath, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Description & ".restorepoint"), True)
             Return 0
         End Function
