@@ -61,8 +61,11 @@ Public Class main
 
     Private Sub listevent_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.DoubleClick, AdditionalInfoToolStripMenuItem.Click
 
-        Call Populate()
-        description.Show()
+        ' Additional Info can be chosen with no row selected, where SelectedItems(0) would throw.
+        If listevent.SelectedItems.Count > 0 Then
+            Call Populate()
+            description.Show()
+        End If
 
     End Sub
     Private Sub listevent_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles listevent.ColumnClick
@@ -133,7 +136,7 @@ Public Class main
 
 
                 ' The saved list replaces the WMI-built list, so only the four saved columns are
-                ' shown afterwards.
+                ' shown afterwards; description, path and manufacturer are left empty.
                 listevent.Items.Clear()
                 Dim lineArray() As String = System.IO.File.ReadAllLines(customfilelocation)
                 For Each entry As String In lineArray
@@ -144,6 +147,7 @@ Public Class main
                     lvItem.SubItems.Add(data(1))
                     lvItem.SubItems.Add(data(2))
                     lvItem.SubItems.Add(data(3))
+                    lvItem.SubItems.AddRange(New String() {"", "", ""})
                     listevent.Items.Add(lvItem)
                 Next
             Else

@@ -41,6 +41,10 @@ Public Class MainWindowTests
         Assert.True(details.Visible)
         Assert.Equal("Service Name: Themes", details.lblservicename.Text)
         details.Hide()
+
+        Window.listevent.SelectedItems.Clear()
+        Window.AdditionalInfoToolStripMenuItem.PerformClick()
+        Assert.False(details.Visible)
     End Sub
 
     <Fact>

@@ -68,6 +68,10 @@ Public Class ProfileTests
         Window.cbotweaks.SelectedItem = "Custom (User Defined)"
         Assert.Equal(20, Window.listevent.Items.Count)
         Assert.Equal("Automatic", Row("Themes").SubItems(3).Text)
+        SelectRow("Themes")
+        Raise(Window.listevent, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal("Startup Type: Automatic", SMARTv2.My.MyProject.Forms.description.lblstartuptype.Text)
+        SMARTv2.My.MyProject.Forms.description.Hide()
         Window.btnapply.PerformClick()
         WaitFor("Successfully applied Custom Settings.")
         AssertStartModes("Themes", "Automatic", "TlntSvr", "Disabled")
