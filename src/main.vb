@@ -154,16 +154,16 @@ Public Class main
 
                 If MessageBox.Show("You must create a Custom List before using Custom. Would you like to save the current list as Custom?", "SMARTv2", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
 
-                    Dim sw As New System.IO.StreamWriter(customfilelocation)
+                    Using sw As New System.IO.StreamWriter(customfilelocation)
 
-                    For Each lvi As ListViewItem In listevent.Items
+                        For Each lvi As ListViewItem In listevent.Items
 
-                        ' Only the first four columns are saved, matching what the load branch
-                        ' above reads back.
-                        sw.WriteLine(lvi.Text & "#" & lvi.SubItems(1).Text & "#" & lvi.SubItems(2).Text & "#" & lvi.SubItems(3).Text)
-                    Next
+                            ' Only the first four columns are saved, matching what the load branch
+                            ' above reads back.
+                            sw.WriteLine(lvi.Text & "#" & lvi.SubItems(1).Text & "#" & lvi.SubItems(2).Text & "#" & lvi.SubItems(3).Text)
+                        Next
 
-                    sw.Close()
+                    End Using
 
                     MsgBox("Successfully created Custom List")
 
@@ -175,15 +175,15 @@ Public Class main
 
     Private Sub btncustom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncustom.Click
 
-        Dim sw As New System.IO.StreamWriter(customfilelocation)
+        Using sw As New System.IO.StreamWriter(customfilelocation)
 
-        For Each lvi As ListViewItem In listevent.Items
+            For Each lvi As ListViewItem In listevent.Items
 
-            sw.WriteLine(lvi.Text & "#" & lvi.SubItems(1).Text & "#" & lvi.SubItems(2).Text & "#" & lvi.SubItems(3).Text)
+                sw.WriteLine(lvi.Text & "#" & lvi.SubItems(1).Text & "#" & lvi.SubItems(2).Text & "#" & lvi.SubItems(3).Text)
 
-        Next
+            Next
 
-        sw.Close()
+        End Using
         MsgBox("Successfully created Custom List")
 
 
