@@ -5,6 +5,7 @@ Module tweaks
     Public Sub customsettings()
 
         Dim i As Integer
+        Dim failed As Boolean
 
         'get services
         Dim objectQuery As New ObjectQuery("select * from Win32_Service")
@@ -23,6 +24,7 @@ Module tweaks
 
                     parameters = {main.listevent.Items.Item(i).SubItems(3).Text}
                     Dim StartMode As Object = Service.InvokeMethod("ChangeStartMode", parameters)
+                    If StartMode <> 0 Then failed = True
                     ' Steps only for rows matching a service name; unmatched rows never advance
                     ' the bar.
                     main.applyprogress.PerformStep()
@@ -33,7 +35,11 @@ Module tweaks
 
         main.updateservices()
         main.timrrestore.Enabled = False
-        MsgBox("Successfully applied Custom Settings.")
+        If failed Then
+            MsgBox("There was an error applying Custom Settings. Some services could not be changed; run SMARTv2 as an administrator and try again.")
+        Else
+            MsgBox("Successfully applied Custom Settings.")
+        End If
         main.Text = "SMARTv2"
         main.Cursor = Cursors.Default
         main.applyprogress.Value = 0

@@ -259,6 +259,7 @@ Public Class main
                     params(0) = "Automatic"
                     Dim result As Object
                     result = objMgmt.InvokeMethod("ChangeStartMode", params)
+                    If result <> 0 Then Throw New ManagementException("ChangeStartMode returned " & result)
                 End If
             Next
             ' With no row selected, SelectedItems(0) throws and the catch shows the error message.
@@ -283,6 +284,7 @@ Public Class main
                     params(0) = "Disabled"
                     Dim result As Object
                     result = objMgmt.InvokeMethod("ChangeStartMode", params)
+                    If result <> 0 Then Throw New ManagementException("ChangeStartMode returned " & result)
                 End If
             Next
             listevent.SelectedItems(0).SubItems(3).Text = "Disabled"
@@ -306,6 +308,7 @@ Public Class main
                     params(0) = "Manual"
                     Dim result As Object
                     result = objMgmt.InvokeMethod("ChangeStartMode", params)
+                    If result <> 0 Then Throw New ManagementException("ChangeStartMode returned " & result)
                 End If
             Next
 
@@ -468,8 +471,8 @@ Public Class main
         ' Disabled first so the tick body runs once per button press.
         tmrdefaultrestore.Enabled = False
         Me.Text = "Generating Restore Point"
-        Dim objWMIService As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
         Try
+            Dim objWMIService As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
 
             If objWMIService IsNot Nothing Then
                 applyprogress.Visible = True
@@ -488,6 +491,8 @@ Public Class main
                 tmrdefaultrestore.Enabled = False
                 applyprogress.Value = 0
                 applyprogress.Visible = False
+                Me.Text = "SMARTv2"
+                Return
 
             End If
 
@@ -497,13 +502,15 @@ Public Class main
             tmrdefaultrestore.Enabled = False
             applyprogress.Value = 0
             applyprogress.Visible = False
+            Me.Text = "SMARTv2"
+            Return
 
         End Try
 
         Try
 
-            ' Runs whether or not the restore point was created; the handlers above only show a
-            ' message and reset the progress bar.
+            ' Runs only once the restore point was created; the handlers above show a message,
+            ' reset the progress bar and return.
             defaultsettings()
 
         Catch
@@ -518,8 +525,8 @@ Public Class main
         timrrestore.Enabled = False
         Me.Text = "Generating Restore Point"
 
-        Dim objWMIService As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
         Try
+            Dim objWMIService As Object = GetObject("winmgmts:\\.\root\default:Systemrestore")
 
             If objWMIService IsNot Nothing Then
                 applyprogress.Visible = True
@@ -537,6 +544,8 @@ Public Class main
                 timrrestore.Enabled = False
                 applyprogress.Value = 0
                 applyprogress.Visible = False
+                Me.Text = "SMARTv2"
+                Return
             End If
 
         Catch exc As Exception
@@ -545,11 +554,13 @@ Public Class main
             timrrestore.Enabled = False
             applyprogress.Value = 0
             applyprogress.Visible = False
+            Me.Text = "SMARTv2"
+            Return
 
         End Try
 
 
-        ' Runs whether or not the restore point was created, repeating the profile choice from
+        ' Runs only once the restore point was created, repeating the profile choice from
         ' btnapply_Click.
         Try
             If cbotweaks.Text = "Choose Service Tweaks" Then

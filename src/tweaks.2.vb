@@ -3,8 +3,8 @@ Partial Module tweaks
     ''' Applies a fixed start-mode profile to 205 named services through WMI, one block per name in
     ''' the order written. It then refreshes the service list, turns off timrrestore and shows a
     ''' confirmation. The routine takes no input; the names and their modes are fixed in code.
-    ''' Nothing is rolled back: any service changed before an exception keeps its new mode. The
-    ''' confirmation is shown whatever status codes the individual calls returned.
+    ''' Nothing is rolled back: any service changed before an exception keeps its new mode. Where
+    ''' any call returned a nonzero status code, an error message takes the confirmation's place.
     ''' </summary>
     Sub tweakedsettings()
         ' The query returns every installed service with all its properties, although only Name is
@@ -15,6 +15,7 @@ Partial Module tweaks
         ' mo is shared by every loop below. Each For Each rebinds it to the service currently
         ' being enumerated, so no block works on a service left over from the previous one.
         Dim mo As Management.ManagementObject
+        Dim failed As Boolean
         ' The wait cursor stays in place from here until the reset after the confirmation. All 205
         ' passes and the service refresh run inside this one call, so the cursor covers the whole
         ' sequence.
@@ -45,8 +46,9 @@ Partial Module tweaks
                 ' "Manual" or "Disabled", and this routine uses the last three. The call returns a
                 ' status code where 0 means success. A non-zero code, such as access denied when
                 ' the process lacks administrator rights, leaves the service unchanged. The next
-                ' line advances the bar all the same.
+                ' line notes it in failed, and the bar advances all the same.
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 ' The bar advances once per matched service, not once per block. A name that does
                 ' not exist on this machine adds no step, so the number of steps taken varies from
                 ' one system to another. A service matched by two blocks adds two.
@@ -60,6 +62,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -72,6 +75,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -84,6 +88,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -94,6 +99,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -107,6 +113,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -117,6 +124,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -127,6 +135,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -139,6 +148,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -149,6 +159,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -159,6 +170,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -169,6 +181,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -179,6 +192,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -189,6 +203,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -199,6 +214,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -209,6 +225,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -219,6 +236,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -229,6 +247,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -239,6 +258,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -249,6 +269,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -259,6 +280,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -269,6 +291,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -279,6 +302,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -289,6 +313,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -299,6 +324,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -309,6 +335,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -319,6 +346,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -329,6 +357,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -339,6 +368,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -349,6 +379,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -359,6 +390,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -369,6 +401,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -379,6 +412,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -389,6 +423,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -399,6 +434,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -409,6 +445,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -419,6 +456,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -429,6 +467,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -439,6 +478,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -449,6 +489,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -459,6 +500,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -469,6 +511,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -479,6 +522,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -489,6 +533,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -499,6 +544,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -509,6 +555,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -519,6 +566,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -529,6 +577,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -539,6 +588,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -549,6 +599,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -559,6 +610,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -569,6 +621,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -579,6 +632,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -589,6 +643,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -599,6 +654,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -609,6 +665,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -619,6 +676,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -629,6 +687,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -639,6 +698,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -649,6 +709,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -659,6 +720,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -669,6 +731,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -679,6 +742,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -689,6 +753,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -701,6 +766,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -714,6 +780,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -724,6 +791,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -734,6 +802,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -744,6 +813,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -754,6 +824,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -764,6 +835,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -774,6 +846,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -784,6 +857,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -794,6 +868,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -804,6 +879,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -814,6 +890,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -824,6 +901,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -834,6 +912,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -844,6 +923,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -854,6 +934,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -864,6 +945,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -874,6 +956,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -884,6 +967,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -894,6 +978,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -904,6 +989,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -914,6 +1000,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -924,6 +1011,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -934,6 +1022,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -944,6 +1033,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -954,6 +1044,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -964,6 +1055,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -974,6 +1066,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -984,6 +1077,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -994,6 +1088,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1004,6 +1099,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1014,6 +1110,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1024,6 +1121,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1039,6 +1137,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1049,6 +1148,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1059,6 +1159,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1071,6 +1172,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1081,6 +1183,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1091,6 +1194,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1101,6 +1205,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1111,6 +1216,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1121,6 +1227,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1131,6 +1238,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1141,6 +1249,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1151,6 +1260,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1161,6 +1271,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1171,6 +1282,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1181,6 +1293,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1191,6 +1304,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1201,6 +1315,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1211,6 +1326,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1221,6 +1337,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1231,6 +1348,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1241,6 +1359,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1251,6 +1370,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1261,6 +1381,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1271,6 +1392,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1281,6 +1403,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1291,6 +1414,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1301,6 +1425,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1311,6 +1436,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1321,6 +1447,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1331,6 +1458,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1341,6 +1469,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1351,6 +1480,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1361,6 +1491,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1371,6 +1502,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1381,6 +1513,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1391,6 +1524,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1401,6 +1535,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1411,6 +1546,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1421,6 +1557,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1431,6 +1568,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1441,6 +1579,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1453,6 +1592,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1463,6 +1603,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1473,6 +1614,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1483,6 +1625,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1493,6 +1636,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1503,6 +1647,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1513,6 +1658,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1525,6 +1671,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1535,6 +1682,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1545,6 +1693,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1555,6 +1704,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1565,6 +1715,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1575,6 +1726,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1585,6 +1737,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1595,6 +1748,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1605,6 +1759,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1615,6 +1770,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1631,6 +1787,7 @@ Partial Module tweaks
                 ' after the next boot.
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1641,6 +1798,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1651,6 +1809,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1661,6 +1820,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1673,6 +1833,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1683,6 +1844,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1693,6 +1855,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1705,6 +1868,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1717,6 +1881,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1727,6 +1892,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1739,6 +1905,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1749,6 +1916,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1759,6 +1927,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1771,6 +1940,7 @@ Partial Module tweaks
                 ' only. The current running state is left as it was.
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1781,6 +1951,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1791,6 +1962,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1801,6 +1973,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1811,6 +1984,7 @@ Partial Module tweaks
 
                 strArray(0) = "Automatic"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1823,6 +1997,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1833,6 +2008,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1843,6 +2019,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1853,6 +2030,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1865,6 +2043,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1875,6 +2054,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1885,6 +2065,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1895,6 +2076,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1905,6 +2087,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1915,6 +2098,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1925,6 +2109,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1935,6 +2120,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1945,6 +2131,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1955,6 +2142,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1965,6 +2153,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1975,6 +2164,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1985,6 +2175,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1997,6 +2188,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2007,6 +2199,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2017,6 +2210,7 @@ Partial Module tweaks
 
                 strArray(0) = "Manual"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2027,6 +2221,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2037,6 +2232,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2047,6 +2243,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2057,6 +2254,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2067,6 +2265,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2078,6 +2277,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2088,6 +2288,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2098,6 +2299,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2108,6 +2310,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2120,6 +2323,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2130,6 +2334,7 @@ Partial Module tweaks
 
                 strArray(0) = "Disabled"
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2143,6 +2348,7 @@ Partial Module tweaks
                 ' UI and reports completion, so each service change has been attempted by the time
                 ' the confirmation is shown.
                 retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -2155,7 +2361,11 @@ Partial Module tweaks
         ' MsgBox is modal and blocks here until the user closes it. The title, cursor and progress
         ' bar below are restored only after that. Until then the bar stays visible at its final
         ' position and the wait cursor remains on the form.
-        MsgBox("Successfully applied Moderate Settings.")
+        If failed Then
+            MsgBox("There was an error applying Moderate Settings. Some services could not be changed; run SMARTv2 as an administrator and try again.")
+        Else
+            MsgBox("Successfully applied Moderate Settings.")
+        End If
         ' The caption is set back to the fixed title, replacing whatever text the form showed
         ' while the profile was applied.
         main.Text = "SMARTv2"

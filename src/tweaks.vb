@@ -16,9 +16,10 @@ Partial Module tweaks
         ' example, 200 blocks over 250 services is 50,000 name comparisons plus 200 WMI queries.
         Dim search As New ManagementObjectSearcher(selectQuery)
         Dim service As ManagementObject
-        ' Holds the return value of each ChangeStartMode call. It is overwritten by the next call
-        ' and not read, so a failed change does not stop the remaining blocks.
+        ' Holds the return value of each ChangeStartMode call. It is overwritten by the next call;
+        ' a nonzero code, a change that failed, sets failed and does not stop the remaining blocks.
         Dim output As Object
+        Dim failed As Boolean
         ' The wait cursor is restored only at the end of the method. Nothing here catches
         ' exceptions, so a ManagementException from any query or call leaves the cursor set and
         ' skips every later block and all the closing steps.
@@ -41,6 +42,7 @@ Partial Module tweaks
                 ' failure through the returned code rather than by throwing, so execution
                 ' continues to the next block.
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 ' The bar steps whenever a call was made, whether or not it succeeded. It
                 ' therefore counts services found, not services changed, and advances less on
                 ' systems where some listed names are absent.
@@ -52,6 +54,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -63,6 +66,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -71,6 +75,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -79,6 +84,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -90,6 +96,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -98,6 +105,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -106,6 +114,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -117,6 +126,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -125,6 +135,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -133,6 +144,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -141,6 +153,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -149,6 +162,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -157,6 +171,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -165,6 +180,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -173,6 +189,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -181,6 +198,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -189,6 +207,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -197,6 +216,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -205,6 +225,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -213,6 +234,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -221,6 +243,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -229,6 +252,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -237,6 +261,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -245,6 +270,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -253,6 +279,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -261,6 +288,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -269,6 +297,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -277,6 +306,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -285,6 +315,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -293,6 +324,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -301,6 +333,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -309,6 +342,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -317,6 +351,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -325,6 +360,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -333,6 +369,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -341,6 +378,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -349,6 +387,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -357,6 +396,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -365,6 +405,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -373,6 +414,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -381,6 +423,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -389,6 +432,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -397,6 +441,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -405,6 +450,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -413,6 +459,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -421,6 +468,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -429,6 +477,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -437,6 +486,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -445,6 +495,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -453,6 +504,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -461,6 +513,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -469,6 +522,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -477,6 +531,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -485,6 +540,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -493,6 +549,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -501,6 +558,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -509,6 +567,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -517,6 +576,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -525,6 +585,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -533,6 +594,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -541,6 +603,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -549,6 +612,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -557,6 +621,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -567,6 +632,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -575,6 +641,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -583,6 +650,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -591,6 +659,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -599,6 +668,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -607,6 +677,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -615,6 +686,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -624,6 +696,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -632,6 +705,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -640,6 +714,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -648,6 +723,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -656,6 +732,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -664,6 +741,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -672,6 +750,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -680,6 +759,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -688,6 +768,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -696,6 +777,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -704,6 +786,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -712,6 +795,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -720,6 +804,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -728,6 +813,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -736,6 +822,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -744,6 +831,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -752,6 +840,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -760,6 +849,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -768,6 +858,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -776,6 +867,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -784,6 +876,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -792,6 +885,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -800,6 +894,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -808,6 +903,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -816,6 +912,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -824,6 +921,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -832,6 +930,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -840,6 +939,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -848,6 +948,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -856,6 +957,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -864,6 +966,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -872,6 +975,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -880,6 +984,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -888,6 +993,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -896,6 +1002,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -904,6 +1011,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -912,6 +1020,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -920,6 +1029,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -928,6 +1038,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -936,6 +1047,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -944,6 +1056,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -952,6 +1065,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -960,6 +1074,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -968,6 +1083,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -976,6 +1092,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -984,6 +1101,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -992,6 +1110,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1000,6 +1119,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1008,6 +1128,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1016,6 +1137,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1024,6 +1146,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1032,6 +1155,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1040,6 +1164,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1048,6 +1173,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1056,6 +1182,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1064,6 +1191,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1072,6 +1200,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1080,6 +1209,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1088,6 +1218,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1096,6 +1227,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1104,6 +1236,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1112,6 +1245,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1120,6 +1254,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1128,6 +1263,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1136,6 +1272,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1144,6 +1281,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1152,6 +1290,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1160,6 +1299,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1168,6 +1308,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1176,6 +1317,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1184,6 +1326,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1192,6 +1335,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1200,6 +1344,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1208,6 +1353,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1216,6 +1362,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1224,6 +1371,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1232,6 +1380,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1240,6 +1389,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1248,6 +1398,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1256,6 +1407,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1264,6 +1416,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1272,6 +1425,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1280,6 +1434,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1288,6 +1443,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1296,6 +1452,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1304,6 +1461,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1312,6 +1470,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1320,6 +1479,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1328,6 +1488,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1336,6 +1497,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1344,6 +1506,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1352,6 +1515,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1360,6 +1524,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1368,6 +1533,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1376,6 +1542,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1384,6 +1551,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1392,6 +1560,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1400,6 +1569,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1408,6 +1578,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1416,6 +1587,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1424,6 +1596,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1432,6 +1605,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1440,6 +1614,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1448,6 +1623,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1456,6 +1632,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1464,6 +1641,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1472,6 +1650,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1480,6 +1659,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1488,6 +1668,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1496,6 +1677,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1504,6 +1686,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1512,6 +1695,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1520,6 +1704,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1528,6 +1713,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1536,6 +1722,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1544,6 +1731,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1552,6 +1740,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1560,6 +1749,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1568,6 +1758,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1576,6 +1767,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1584,6 +1776,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1592,6 +1785,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1600,6 +1794,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1608,6 +1803,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1616,6 +1812,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1624,6 +1821,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1632,6 +1830,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1640,6 +1839,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1648,6 +1848,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1656,6 +1857,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1664,6 +1866,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Disabled"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1672,6 +1875,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1680,6 +1884,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Manual"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1688,6 +1893,7 @@ Partial Module tweaks
                 Dim args(0) As String
                 args(0) = "Automatic"
                 output = service.InvokeMethod("ChangeStartMode", args)
+                If output <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
         Next
@@ -1697,10 +1903,14 @@ Partial Module tweaks
         ' The timer is disabled before the message box opens. The modal box keeps pumping
         ' messages, so an enabled Windows Forms timer could still tick while the box waits.
         main.timrrestore.Enabled = False
-        ' This message appears once every block has run, whatever the individual return codes held
-        ' in output were. The box is modal, so the title, cursor and progress reset below wait
-        ' until it is dismissed.
-        MsgBox("Successfully applied Safe Settings.")
+        ' This message appears once every block has run; it tells of the failure where any block's
+        ' call returned a nonzero code. The box is modal, so the title, cursor and progress reset
+        ' below wait until it is dismissed.
+        If failed Then
+            MsgBox("There was an error applying Safe Settings. Some services could not be changed; run SMARTv2 as an administrator and try again.")
+        Else
+            MsgBox("Successfully applied Safe Settings.")
+        End If
         ' Puts the window title back to its plain form.
         main.Text = "SMARTv2"
         ' Undoes the wait cursor set before the first block.
@@ -2136,32 +2346,38 @@ Partial Module tweaks
     }
 
     Sub defaultsettings()
-        applyprofile(defaultprofile, "Successfully applied Default Settings.")
+        applyprofile(defaultprofile, "Default")
     End Sub
 
     Sub supertweakedsettings()
-        applyprofile(supertweakedprofile, "Successfully applied Advanced Settings.")
+        applyprofile(supertweakedprofile, "Advanced")
     End Sub
 
     ''' <summary>
     ''' Walks a profile as safesettings walks its blocks: each name in order, matched exactly,
     ''' gets ChangeStartMode with its mode and one progress step; then the list is refreshed and
-    ''' message shown, with the same closing steps.
+    ''' the success message shown, or the error message where a call returned a nonzero code,
+    ''' with the same closing steps.
     ''' </summary>
-    Private Sub applyprofile(ByVal profile As String(,), ByVal message As String)
+    Private Sub applyprofile(ByVal profile As String(,), ByVal name As String)
         Dim search As New ManagementObjectSearcher(New ObjectQuery("select * from Win32_Service"))
+        Dim failed As Boolean
         main.Cursor = Cursors.WaitCursor
         For i As Integer = 0 To profile.GetUpperBound(0)
             For Each service As ManagementObject In search.Get
                 If service("Name").ToString() = profile(i, 0) Then
-                    service.InvokeMethod("ChangeStartMode", New String() {profile(i, 1)})
+                    If service.InvokeMethod("ChangeStartMode", New String() {profile(i, 1)}) <> 0 Then failed = True
                     main.applyprogress.PerformStep()
                 End If
             Next
         Next
         main.updateservices()
         main.timrrestore.Enabled = False
-        MsgBox(message)
+        If failed Then
+            MsgBox("There was an error applying " & name & " Settings. Some services could not be changed; run SMARTv2 as an administrator and try again.")
+        Else
+            MsgBox("Successfully applied " & name & " Settings.")
+        End If
         main.Text = "SMARTv2"
         main.Cursor = Cursors.Default
         main.applyprogress.Value = 0

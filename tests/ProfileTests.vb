@@ -42,6 +42,27 @@ Public Class ProfileTests
         WaitFor("Successfully applied Default Settings.")
         Assert.Equal(before, File.ReadAllText(RestorePointPath))
         AssertStartModes("BITS", "Automatic")
+
+        ' Where no restore point can be made, nothing is applied.
+        Messages.Clear()
+        NotAnAdministrator()
+        Window.btndefaults.PerformClick()
+        WaitFor("There was a problem creating a Restore Point. Check your settings and try again")
+        Assert.Single(Messages)
+        Assert.Equal("SMARTv2", Window.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EachProfileTellsOfTheChangesThatTheServiceManagerRefused()
+        Window.btncustom.PerformClick()
+        NotAnAdministrator()
+        For Each profile In {"Safe", "Moderate", "Advanced", "Custom"}
+            Window.cbotweaks.SelectedItem = Window.cbotweaks.Items.Cast(Of String)().First(Function(item) item.StartsWith(profile))
+            Window.btnapply.PerformClick()
+            WaitFor("There was an error applying " & profile & " Settings. Some services could not be changed; run SMARTv2 as an administrator and try again.")
+        Next
+        Assert.DoesNotContain(Messages, Function(message) message.StartsWith("Successfully applied"))
+        AssertStartModes("BITS", "Automatic", "Fax", "Manual")
     End Sub
 
     <Fact>

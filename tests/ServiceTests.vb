@@ -40,6 +40,18 @@ Public Class ServiceTests
             AssertStartModes("sshd", item.Text)
         Next
         Assert.Empty(Messages)
+
+        ' A change that the service manager refuses shows the error and keeps the shown mode.
+        NotAnAdministrator()
+        For Each item In {Window.DisabledToolStripMenuItem, Window.ManualToolStripMenuItem}
+            SelectRow("sshd")
+            item.PerformClick()
+            Assert.Equal("Error Changing Startup to " & item.Text, Messages.Last())
+        Next
+        SelectRow("Fax")
+        Window.AutomaticToolStripMenuItem.PerformClick()
+        Assert.Equal("Error Changing Startup to Automatic", Messages.Last())
+        AssertStartModes("sshd", "Automatic", "Fax", "Manual")
     End Sub
 
     <Fact>
@@ -61,6 +73,16 @@ Public Class ServiceTests
         AssertStartModes("BITS", "Manual", "RemoteRegistry", "Disabled", "TrkWks", "Disabled", "WSearch", "Disabled", "Fax", "Manual", "Themes", "Automatic", "sshd", "Manual", "WpnService", "Automatic")
         Assert.Equal("SMARTv2", Window.Text)
         Assert.False(Window.applyprogress.Visible)
+
+        ' Where no restore point can be made, nothing is applied.
+        Messages.Clear()
+        NotAnAdministrator()
+        File.Delete(RestorePointPath)
+        Window.btnapply.PerformClick()
+        WaitFor("There was a problem creating a Restore Point. Check your settings and try again")
+        Assert.Equal(2, Messages.Count)
+        Assert.False(File.Exists(RestorePointPath))
+        Assert.Equal("SMARTv2", Window.Text)
     End Sub
 
 End Class

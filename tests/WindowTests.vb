@@ -16,11 +16,12 @@ Public MustInherit Class WindowTests
     Protected Shared ReadOnly CustomListPath As String = Path.Combine(Application.StartupPath, "Custom_DONOTMODIFY.txt")
 
     ''' <summary>
-    ''' Each test starts from a fresh copy of the stand-in's service table, with no restore
-    ''' point and no custom list, and the window showing that table.
+    ''' Each test starts from a fresh copy of the stand-in's service table, writable as for an
+    ''' administrator, with no restore point and no custom list, and the window showing that table.
     ''' </summary>
     Protected Sub New()
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fresh-services.txt"), TablePath, True)
+        File.SetAttributes(TablePath, FileAttributes.Normal)
         File.Delete(RestorePointPath)
         File.Delete(CustomListPath)
         Messages.Clear()
@@ -66,6 +67,13 @@ Public MustInherit Class WindowTests
     ''' </summary>
     Protected Shared Sub Raise(ByVal control As Control, ByVal onEvent As String, ByVal e As EventArgs)
         control.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {e})
+    End Sub
+
+    ''' <summary>
+    ''' A read-only service table stands for a user who isn't an administrator.
+    ''' </summary>
+    Protected Shared Sub NotAnAdministrator()
+        File.SetAttributes(TablePath, FileAttributes.ReadOnly)
     End Sub
 
     Protected Shared Function Row(ByVal serviceName As String) As ListViewItem
