@@ -107,7 +107,7 @@ Public Class loadservices
         Dim query As New SelectQuery("Win32_Service")
 
         Dim services As New ManagementObjectSearcher(query)
-        For Each info In services.[Get]()
+        For Each info In services.Get()
             ' A Nothing result is skipped in every collection at once, so all seven collections
             ' stay the same length.
             If Not info Is Nothing Then

@@ -18,7 +18,7 @@ Module tweaks
 
             ' Get() reruns the WMI query for every list row.
             For Each Service In objectSearcher.Get()
-                Dim parameters As [String]()
+                Dim parameters As String()
 
                 If Service("Name").ToString = main.listevent.Items.Item(i).SubItems(0).Text Then
 

@@ -47,7 +47,7 @@ Partial Module tweaks
                 ' status code where 0 means success. A non-zero code, such as access denied when
                 ' the process lacks administrator rights, leaves the service unchanged. The next
                 ' line notes it in failed, and the bar advances all the same.
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 ' The bar advances once per matched service, not once per block. A name that does
                 ' not exist on this machine adds no step, so the number of steps taken varies from
@@ -61,7 +61,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -74,7 +74,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -87,7 +87,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -98,7 +98,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -112,7 +112,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -123,7 +123,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -134,7 +134,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -147,7 +147,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -158,7 +158,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -169,7 +169,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -180,7 +180,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -191,7 +191,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -202,7 +202,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -213,7 +213,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -224,7 +224,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -235,7 +235,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -246,7 +246,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -257,7 +257,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -268,7 +268,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -279,7 +279,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -290,7 +290,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -301,7 +301,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -312,7 +312,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -323,7 +323,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -334,7 +334,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -345,7 +345,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -356,7 +356,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -367,7 +367,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -378,7 +378,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -389,7 +389,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -400,7 +400,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -411,7 +411,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -422,7 +422,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -433,7 +433,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -444,7 +444,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -455,7 +455,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -466,7 +466,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -477,7 +477,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -488,7 +488,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -499,7 +499,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -510,7 +510,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -521,7 +521,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -532,7 +532,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -543,7 +543,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -554,7 +554,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -565,7 +565,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -576,7 +576,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -587,7 +587,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -598,7 +598,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -609,7 +609,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -620,7 +620,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -631,7 +631,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -642,7 +642,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -653,7 +653,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -664,7 +664,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -675,7 +675,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -686,7 +686,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -697,7 +697,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -708,7 +708,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -719,7 +719,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -730,7 +730,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -741,7 +741,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -752,7 +752,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -765,7 +765,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -779,7 +779,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -790,7 +790,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -801,7 +801,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -812,7 +812,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -823,7 +823,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -834,7 +834,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -845,7 +845,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -856,7 +856,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -867,7 +867,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -878,7 +878,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -889,7 +889,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -900,7 +900,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -911,7 +911,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -922,7 +922,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -933,7 +933,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -944,7 +944,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -955,7 +955,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -966,7 +966,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -977,7 +977,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -988,7 +988,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -999,7 +999,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1010,7 +1010,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1021,7 +1021,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1032,7 +1032,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1043,7 +1043,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1054,7 +1054,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1065,7 +1065,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1076,7 +1076,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1087,7 +1087,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1098,7 +1098,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1109,7 +1109,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1120,7 +1120,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1136,7 +1136,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1147,7 +1147,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1158,7 +1158,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1171,7 +1171,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1182,7 +1182,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1193,7 +1193,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1204,7 +1204,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1215,7 +1215,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1226,7 +1226,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1237,7 +1237,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1248,7 +1248,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1259,7 +1259,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1270,7 +1270,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1281,7 +1281,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1292,7 +1292,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1303,7 +1303,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1314,7 +1314,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1325,7 +1325,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1336,7 +1336,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1347,7 +1347,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1358,7 +1358,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1369,7 +1369,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1380,7 +1380,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1391,7 +1391,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1402,7 +1402,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1413,7 +1413,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1424,7 +1424,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1435,7 +1435,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1446,7 +1446,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1457,7 +1457,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1468,7 +1468,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1479,7 +1479,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1490,7 +1490,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1501,7 +1501,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1512,7 +1512,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1523,7 +1523,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1534,7 +1534,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1545,7 +1545,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1556,7 +1556,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1567,7 +1567,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1578,7 +1578,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1591,7 +1591,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1602,7 +1602,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1613,7 +1613,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1624,7 +1624,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1635,7 +1635,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1646,7 +1646,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1657,7 +1657,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1670,7 +1670,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1681,7 +1681,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1692,7 +1692,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1703,7 +1703,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1714,7 +1714,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1725,7 +1725,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1736,7 +1736,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1747,7 +1747,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1758,7 +1758,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1769,7 +1769,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1786,7 +1786,7 @@ Partial Module tweaks
                 ' Automatic rather than changing it to a mode that would leave WMI unavailable
                 ' after the next boot.
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1797,7 +1797,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1808,7 +1808,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1819,7 +1819,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1832,7 +1832,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1843,7 +1843,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1854,7 +1854,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1867,7 +1867,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1880,7 +1880,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1891,7 +1891,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1904,7 +1904,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1915,7 +1915,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1926,7 +1926,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1939,7 +1939,7 @@ Partial Module tweaks
                 ' Automatic here, like every other mode in this routine, changes configuration
                 ' only. The current running state is left as it was.
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1950,7 +1950,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1961,7 +1961,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1972,7 +1972,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1983,7 +1983,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Automatic"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -1996,7 +1996,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2007,7 +2007,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2018,7 +2018,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2029,7 +2029,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2042,7 +2042,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2053,7 +2053,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2064,7 +2064,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2075,7 +2075,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2086,7 +2086,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2097,7 +2097,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2108,7 +2108,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2119,7 +2119,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2130,7 +2130,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2141,7 +2141,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2152,7 +2152,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2163,7 +2163,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2174,7 +2174,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2187,7 +2187,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2198,7 +2198,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2209,7 +2209,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Manual"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2220,7 +2220,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2231,7 +2231,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2242,7 +2242,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2253,7 +2253,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2264,7 +2264,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2276,7 +2276,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2287,7 +2287,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2298,7 +2298,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2309,7 +2309,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2322,7 +2322,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2333,7 +2333,7 @@ Partial Module tweaks
                 Dim retVal As Object
 
                 strArray(0) = "Disabled"
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
@@ -2347,7 +2347,7 @@ Partial Module tweaks
                 ' This is the last ChangeStartMode call. Every later statement only refreshes the
                 ' UI and reports completion, so each service change has been attempted by the time
                 ' the confirmation is shown.
-                retVal = CType(mo.InvokeMethod("ChangeStartMode", CType(strArray, Object())), Object)
+                retVal = mo.InvokeMethod("ChangeStartMode", strArray)
                 If retVal <> 0 Then failed = True
                 main.applyprogress.PerformStep()
             End If
