@@ -117,14 +117,14 @@ Public Class loadservices
                 ' collection.
                 Try
                     _ServiceDisplayName.Add(info("DisplayName").ToString())
-                Catch loc_exArg As Exception
+                Catch ex As Exception
 
                     _ServiceDisplayName.Add(mUnknown)
                 End Try
                 Try
                     _ServiceDescription.Add(info("Description").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServiceDescription.Add(mUnknown)
 
                 End Try
@@ -132,35 +132,35 @@ Public Class loadservices
                 Try
                     _ServiceStartMode.Add(info("StartMode").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServiceStartMode.Add(mUnknown)
 
                 End Try
                 Try
                     _ServiceState.Add(info("State").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServiceState.Add(mUnknown)
 
                 End Try
                 Try
                     _ServiceStatus.Add(info("Status").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServiceStatus.Add(mUnknown)
 
                 End Try
                 Try
                     _ServicePathName.Add(info("PathName").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServicePathName.Add(mUnknown)
 
                 End Try
                 Try
                     _ServiceManufacturer.Add(info("Manufacturer").ToString())
 
-                Catch loc_exArg As Exception
+                Catch ex As Exception
                     _ServiceManufacturer.Add(mUnknown)
 
                 End Try

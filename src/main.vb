@@ -86,14 +86,14 @@ Public Class main
         description.lblloggedon.Text = "Location: " & listevent.SelectedItems(0).SubItems(5).Text
         description.txtdescript.Text = listevent.SelectedItems(0).SubItems(4).Text
         Call dependents()
-        Call thetype()
+        Call author()
 
 
     End Sub
     Public Sub dependents()
         ' Column 0 holds the service name, which ServiceController takes to open the service.
-        Dim infotyle As New ServiceController(listevent.SelectedItems(0).SubItems(0).Text)
-        Dim d As ServiceController() = infotyle.DependentServices
+        Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(0).Text)
+        Dim d As ServiceController() = sc.DependentServices
         If d.Length = 0 Then
             description.lbldependent.Text = "Dependent(s): None"
         Else
@@ -105,15 +105,15 @@ Public Class main
             Next
         End If
     End Sub
-    Public Sub thetype()
+    Public Sub author()
 
         Try
 
-            Dim infothe As System.Diagnostics.FileVersionInfo
+            Dim versioninfo As System.Diagnostics.FileVersionInfo
             ' Column 5 holds the service path; any exception here falls back to the fixed company
             ' text below.
-            infothe = System.Diagnostics.FileVersionInfo.GetVersionInfo(listevent.SelectedItems(0).SubItems(5).Text)
-            description.lblauthor.Text = "Distributed by: " & infothe.CompanyName
+            versioninfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(listevent.SelectedItems(0).SubItems(5).Text)
+            description.lblauthor.Text = "Distributed by: " & versioninfo.CompanyName
         Catch
             description.lblauthor.Text = "Distributed by: Microsoft Corporation"
         End Try
@@ -122,7 +122,7 @@ Public Class main
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
+    Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
         'This Button closes the Application when clicked.
         Application.Exit()
 

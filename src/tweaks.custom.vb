@@ -23,8 +23,8 @@ Module tweaks
                 If Service("Name").ToString = main.listevent.Items.Item(i).SubItems(0).Text Then
 
                     parameters = {main.listevent.Items.Item(i).SubItems(3).Text}
-                    Dim StartMode As Object = Service.InvokeMethod("ChangeStartMode", parameters)
-                    If StartMode <> 0 Then failed = True
+                    Dim result As Object = Service.InvokeMethod("ChangeStartMode", parameters)
+                    If result <> 0 Then failed = True
                     ' Steps only for rows matching a service name; unmatched rows never advance
                     ' the bar.
                     main.applyprogress.PerformStep()
