@@ -8,14 +8,14 @@ Public Class description
 
     Private Sub btnwebsearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnwebsearch.Click
         Dim webquery As String
-        ' Needs a selected row in main.listevent; the first column of the first selected row
+        ' Needs a selected row in main.listservices; the first column of the first selected row
         ' becomes the search term.
-        webquery = "http://www.bing.com/search?q=" & "What is " & main.listevent.SelectedItems.Item(0).SubItems(0).Text & " Windows Service"
+        webquery = "http://www.bing.com/search?q=" & "What is " & main.listservices.SelectedItems.Item(0).SubItems(0).Text & " Windows Service"
         Process.Start(webquery)
     End Sub
 
     Private Sub btnvipers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnvipers.Click
-        Dim serchQuery = "http://www.blackviper.com/wiki/" & (main.listevent.SelectedItems.Item(0).SubItems(0).Text)
+        Dim serchQuery = "http://www.blackviper.com/wiki/" & (main.listservices.SelectedItems.Item(0).SubItems(0).Text)
         Process.Start(serchQuery)
     End Sub
 

@@ -24,7 +24,7 @@ Partial Class main
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(main))
-        Me.listevent = New System.Windows.Forms.ListView()
+        Me.listservices = New System.Windows.Forms.ListView()
         Me.thename = New System.Windows.Forms.ColumnHeader()
         Me.thesystename = New System.Windows.Forms.ColumnHeader()
         Me.thestatus = New System.Windows.Forms.ColumnHeader()
@@ -58,23 +58,23 @@ Partial Class main
         CType(Me.pichelp, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'listevent
+        'listservices
         '
-        Me.listevent.AllowColumnReorder = True
-        Me.listevent.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.listservices.AllowColumnReorder = True
+        Me.listservices.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.listevent.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.thename, Me.thesystename, Me.thestatus, Me.thestartup})
-        Me.listevent.ContextMenuStrip = Me.contextchoices
-        Me.listevent.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.listevent.FullRowSelect = True
-        Me.listevent.GridLines = True
-        Me.listevent.Location = New System.Drawing.Point(-1, 0)
-        Me.listevent.Name = "listevent"
-        Me.listevent.Size = New System.Drawing.Size(954, 528)
-        Me.listevent.TabIndex = 3
-        Me.listevent.UseCompatibleStateImageBehavior = False
-        Me.listevent.View = System.Windows.Forms.View.Details
+        Me.listservices.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.thename, Me.thesystename, Me.thestatus, Me.thestartup})
+        Me.listservices.ContextMenuStrip = Me.contextchoices
+        Me.listservices.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.listservices.FullRowSelect = True
+        Me.listservices.GridLines = True
+        Me.listservices.Location = New System.Drawing.Point(-1, 0)
+        Me.listservices.Name = "listservices"
+        Me.listservices.Size = New System.Drawing.Size(954, 528)
+        Me.listservices.TabIndex = 3
+        Me.listservices.UseCompatibleStateImageBehavior = False
+        Me.listservices.View = System.Windows.Forms.View.Details
         '
         'thename
         '
@@ -283,7 +283,7 @@ Partial Class main
         Me.Controls.Add(Me.btndefaults)
         Me.Controls.Add(Me.btnapply)
         Me.Controls.Add(Me.btnexit)
-        Me.Controls.Add(Me.listevent)
+        Me.Controls.Add(Me.listservices)
         Me.Controls.Add(Me.piclogo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -300,7 +300,7 @@ Partial Class main
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents listevent As System.Windows.Forms.ListView
+    Friend WithEvents listservices As System.Windows.Forms.ListView
     Friend WithEvents thename As System.Windows.Forms.ColumnHeader
     Friend WithEvents thesystename As System.Windows.Forms.ColumnHeader
     Friend WithEvents thestatus As System.Windows.Forms.ColumnHeader

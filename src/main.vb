@@ -19,7 +19,7 @@ Public Class main
 
 
     Public Sub refreshservices()
-        listevent.Items.Clear()
+        listservices.Items.Clear()
 
         Try
             ' A fresh loadservices each time, as Initialize adds to its lists at every call.
@@ -31,7 +31,7 @@ Public Class main
 
                 ' Column layout used by every other handler: 0 service name, 1 display name, 2
                 ' status, 3 start mode, 4 description, 5 path, 6 manufacturer.
-                With listevent.Items.Add(services(i).ServiceName)
+                With listservices.Items.Add(services(i).ServiceName)
                     .SubItems.Add(services(i).DisplayName)
                     .SubItems.Add(services(i).Status.ToString)
                     ' Assumes _info lists services in the same order and count as GetServices, so
@@ -46,8 +46,8 @@ Public Class main
 
             ' Sorting happens after all rows are added, so the on-screen order no longer matches
             ' the index i used above.
-            listevent.Sorting = Windows.Forms.SortOrder.Ascending
-            listevent.Sort()
+            listservices.Sorting = Windows.Forms.SortOrder.Ascending
+            listservices.Sort()
         Catch ex As Exception
             ' Rows added before the failure stay in the list.
             MsgBox("There was an error retrieiving Services")
@@ -59,32 +59,32 @@ Public Class main
     End Sub
 
 
-    Private Sub listevent_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.DoubleClick, AdditionalInfoToolStripMenuItem.Click
+    Private Sub listservices_DoubleClick(ByVal sender As Object, ByVal e As EventArgs) Handles listservices.DoubleClick, AdditionalInfoToolStripMenuItem.Click
 
         ' Additional Info can be chosen with no row selected, where SelectedItems(0) would throw.
-        If listevent.SelectedItems.Count > 0 Then
+        If listservices.SelectedItems.Count > 0 Then
             Call Populate()
             description.Show()
         End If
 
     End Sub
-    Private Sub listevent_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles listevent.ColumnClick
+    Private Sub listservices_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles listservices.ColumnClick
         ' A second click on the same header sorts the other way.
         sortascending = Not (e.Column = sortcolumn And sortascending)
         sortcolumn = e.Column
-        listevent.ListViewItemSorter = New loadservices(e.Column, sortascending)
+        listservices.ListViewItemSorter = New loadservices(e.Column, sortascending)
     End Sub
     Private sortcolumn As Integer = -1
     Private sortascending As Boolean
-    Private Sub listevent_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles listevent.SelectedIndexChanged
+    Private Sub listservices_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles listservices.SelectedIndexChanged
     End Sub
     Public Sub Populate()
-        description.lbldisplayname.Text = "Display Name: " & listevent.SelectedItems(0).SubItems(1).Text
-        description.lblservicename.Text = "Service Name: " & listevent.SelectedItems(0).SubItems(0).Text
-        description.lblstatus.Text = "Current Status: " & listevent.SelectedItems(0).SubItems(2).Text
-        description.lblstartuptype.Text = "Startup Type: " & listevent.SelectedItems(0).SubItems(3).Text
-        description.lblloggedon.Text = "Location: " & listevent.SelectedItems(0).SubItems(5).Text
-        description.txtdescript.Text = listevent.SelectedItems(0).SubItems(4).Text
+        description.lbldisplayname.Text = "Display Name: " & listservices.SelectedItems(0).SubItems(1).Text
+        description.lblservicename.Text = "Service Name: " & listservices.SelectedItems(0).SubItems(0).Text
+        description.lblstatus.Text = "Current Status: " & listservices.SelectedItems(0).SubItems(2).Text
+        description.lblstartuptype.Text = "Startup Type: " & listservices.SelectedItems(0).SubItems(3).Text
+        description.lblloggedon.Text = "Location: " & listservices.SelectedItems(0).SubItems(5).Text
+        description.txtdescript.Text = listservices.SelectedItems(0).SubItems(4).Text
         Call dependents()
         Call author()
 
@@ -92,7 +92,7 @@ Public Class main
     End Sub
     Public Sub dependents()
         ' Column 0 holds the service name, which ServiceController takes to open the service.
-        Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(0).Text)
+        Dim sc As New ServiceController(listservices.SelectedItems(0).SubItems(0).Text)
         Dim d As ServiceController() = sc.DependentServices
         If d.Length = 0 Then
             description.lbldependent.Text = "Dependent(s): None"
@@ -112,7 +112,7 @@ Public Class main
             Dim versioninfo As System.Diagnostics.FileVersionInfo
             ' Column 5 holds the service path; any exception here falls back to the fixed company
             ' text below.
-            versioninfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(listevent.SelectedItems(0).SubItems(5).Text)
+            versioninfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(listservices.SelectedItems(0).SubItems(5).Text)
             description.lblauthor.Text = "Distributed by: " & versioninfo.CompanyName
         Catch
             description.lblauthor.Text = "Distributed by: Microsoft Corporation"
@@ -137,7 +137,7 @@ Public Class main
 
                 ' The saved list replaces the WMI-built list, so only the four saved columns are
                 ' shown afterwards; description, path and manufacturer are left empty.
-                listevent.Items.Clear()
+                listservices.Items.Clear()
                 Dim lineArray() As String = System.IO.File.ReadAllLines(customfilelocation)
                 For Each entry As String In lineArray
                     ' Each line must hold at least four '#'-separated fields: service name,
@@ -148,7 +148,7 @@ Public Class main
                     lvItem.SubItems.Add(data(2))
                     lvItem.SubItems.Add(data(3))
                     lvItem.SubItems.AddRange(New String() {"", "", ""})
-                    listevent.Items.Add(lvItem)
+                    listservices.Items.Add(lvItem)
                 Next
             Else
 
@@ -156,7 +156,7 @@ Public Class main
 
                     Using sw As New System.IO.StreamWriter(customfilelocation)
 
-                        For Each lvi As ListViewItem In listevent.Items
+                        For Each lvi As ListViewItem In listservices.Items
 
                             ' Only the first four columns are saved, matching what the load branch
                             ' above reads back.
@@ -177,7 +177,7 @@ Public Class main
 
         Using sw As New System.IO.StreamWriter(customfilelocation)
 
-            For Each lvi As ListViewItem In listevent.Items
+            For Each lvi As ListViewItem In listservices.Items
 
                 sw.WriteLine(lvi.Text & "#" & lvi.SubItems(1).Text & "#" & lvi.SubItems(2).Text & "#" & lvi.SubItems(3).Text)
 
@@ -252,7 +252,7 @@ Public Class main
 
             For Each objMgmt As ManagementObject In objManagementObjectSearcher.Get
                 ' WMI Name matches ServiceController.ServiceName, which is column 0.
-                If objMgmt("Name").ToString = listevent.SelectedItems(0).SubItems(0).Text Then
+                If objMgmt("Name").ToString = listservices.SelectedItems(0).SubItems(0).Text Then
                     Dim params(0) As String
                     ' "Automatic", "Disabled" and "Manual" are the mode strings
                     ' Win32_Service.ChangeStartMode accepts.
@@ -263,7 +263,7 @@ Public Class main
                 End If
             Next
             ' With no row selected, SelectedItems(0) throws and the catch shows the error message.
-            listevent.SelectedItems(0).SubItems(3).Text = "Automatic"
+            listservices.SelectedItems(0).SubItems(3).Text = "Automatic"
 
         Catch ex As Exception
             MsgBox("Error Changing Startup to Automatic")
@@ -279,7 +279,7 @@ Public Class main
             Dim objManagementObjectSearcher As New ManagementObjectSearcher(objQuery)
 
             For Each objMgmt As ManagementObject In objManagementObjectSearcher.Get
-                If objMgmt("Name").ToString = listevent.SelectedItems(0).SubItems(0).Text Then
+                If objMgmt("Name").ToString = listservices.SelectedItems(0).SubItems(0).Text Then
                     Dim params(0) As String
                     params(0) = "Disabled"
                     Dim result As Object
@@ -287,7 +287,7 @@ Public Class main
                     If result <> 0 Then Throw New ManagementException("ChangeStartMode returned " & result)
                 End If
             Next
-            listevent.SelectedItems(0).SubItems(3).Text = "Disabled"
+            listservices.SelectedItems(0).SubItems(3).Text = "Disabled"
 
         Catch ex As Exception
             MsgBox("Error Changing Startup to Disabled")
@@ -303,7 +303,7 @@ Public Class main
             Dim objManagementObjectSearcher As New ManagementObjectSearcher(objQuery)
 
             For Each objMgmt As ManagementObject In objManagementObjectSearcher.Get
-                If objMgmt("Name").ToString = listevent.SelectedItems(0).SubItems(0).Text Then
+                If objMgmt("Name").ToString = listservices.SelectedItems(0).SubItems(0).Text Then
                     Dim params(0) As String
                     params(0) = "Manual"
                     Dim result As Object
@@ -312,7 +312,7 @@ Public Class main
                 End If
             Next
 
-            listevent.SelectedItems(0).SubItems(3).Text = "Manual"
+            listservices.SelectedItems(0).SubItems(3).Text = "Manual"
 
         Catch ex As Exception
             MsgBox("Error Changing Startup to Manual")
@@ -323,27 +323,27 @@ Public Class main
     Private Sub StartServiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartServiceToolStripMenuItem.Click
 
         ' Without this check SelectedItems(0) would throw with nothing selected.
-        If listevent.SelectedItems.Count > 0 Then
+        If listservices.SelectedItems.Count > 0 Then
             Try
 
                 ' This item acts as a toggle: a Stopped service is started and a Running one is
                 ' stopped; pending states do nothing.
-                If listevent.SelectedItems(0).SubItems(2).Text = "Stopped" Then
+                If listservices.SelectedItems(0).SubItems(2).Text = "Stopped" Then
                     ' ServiceController accepts either the display name or the service name, so
                     ' columns 0 and 1 both identify the service.
-                    Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(1).Text)
+                    Dim sc As New ServiceController(listservices.SelectedItems(0).SubItems(1).Text)
                     ' Start returns without waiting, so the refreshed row may still show a pending
                     ' status.
                     sc.Start()
-                    listevent.Items.Clear()
+                    listservices.Items.Clear()
                     refreshservices()
                     sc = Nothing
 
-                ElseIf listevent.SelectedItems(0).SubItems(2).Text = "Running" Then
+                ElseIf listservices.SelectedItems(0).SubItems(2).Text = "Running" Then
 
-                    Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(0).Text)
+                    Dim sc As New ServiceController(listservices.SelectedItems(0).SubItems(0).Text)
                     sc.Stop()
-                    listevent.Items.Clear()
+                    listservices.Items.Clear()
                     refreshservices()
                     sc = Nothing
                 End If
@@ -358,24 +358,24 @@ Public Class main
 
     Private Sub StopServiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopServiceToolStripMenuItem.Click
 
-        If listevent.SelectedItems.Count > 0 Then
+        If listservices.SelectedItems.Count > 0 Then
             Try
 
                 ' Mirrors the start handler: a Running service is stopped and a Stopped one is
                 ' started.
-                If listevent.SelectedItems(0).SubItems(2).Text = "Running" Then
+                If listservices.SelectedItems(0).SubItems(2).Text = "Running" Then
 
-                    Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(1).Text)
+                    Dim sc As New ServiceController(listservices.SelectedItems(0).SubItems(1).Text)
                     sc.Stop()
-                    listevent.Items.Clear()
+                    listservices.Items.Clear()
                     refreshservices()
                     sc = Nothing
 
-                ElseIf listevent.SelectedItems(0).SubItems(2).Text = "Stopped" Then
+                ElseIf listservices.SelectedItems(0).SubItems(2).Text = "Stopped" Then
 
-                    Dim sc As New ServiceController(listevent.SelectedItems(0).SubItems(0).Text)
+                    Dim sc As New ServiceController(listservices.SelectedItems(0).SubItems(0).Text)
                     sc.Start()
-                    listevent.Items.Clear()
+                    listservices.Items.Clear()
                     refreshservices()
                     sc = Nothing
                 End If

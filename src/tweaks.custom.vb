@@ -13,16 +13,16 @@ Module tweaks
         main.Cursor = Cursors.WaitCursor
 
         ' With an empty list this loop is skipped and the success message still shows.
-        For i = 0 To main.listevent.Items.Count - 1 Step 1
+        For i = 0 To main.listservices.Items.Count - 1 Step 1
             Dim Service As ManagementObject
 
             ' Get() reruns the WMI query for every list row.
             For Each Service In objectSearcher.Get()
                 Dim parameters As String()
 
-                If Service("Name").ToString = main.listevent.Items.Item(i).SubItems(0).Text Then
+                If Service("Name").ToString = main.listservices.Items.Item(i).SubItems(0).Text Then
 
-                    parameters = {main.listevent.Items.Item(i).SubItems(3).Text}
+                    parameters = {main.listservices.Items.Item(i).SubItems(3).Text}
                     Dim result As Object = Service.InvokeMethod("ChangeStartMode", parameters)
                     If result <> 0 Then failed = True
                     ' Steps only for rows matching a service name; unmatched rows never advance

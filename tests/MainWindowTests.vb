@@ -5,8 +5,8 @@ Public Class MainWindowTests
     Public Sub ListsTheServicesOfTheTableWithStatusAndStartupType()
         Assert.Equal("SMARTv2", Window.Text)
         Assert.Equal("Choose Service Tweaks", Window.cbotweaks.Text)
-        Assert.Equal(20, Window.listevent.Items.Count)
-        Assert.Equal({"Service Name", "Display Name", "Current Status", "Startup Type"}, Window.listevent.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text))
+        Assert.Equal(20, Window.listservices.Items.Count)
+        Assert.Equal({"Service Name", "Display Name", "Current Status", "Startup Type"}, Window.listservices.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text))
         Assert.Equal({"TlntSvr", "Telnet", "Stopped", "Disabled"}, Row("TlntSvr").SubItems.Cast(Of ListViewItem.ListViewSubItem)().Take(4).Select(Function(s) s.Text))
         Assert.Equal({"Running", "Automatic"}, {Row("Spooler").SubItems(2).Text, Row("Spooler").SubItems(3).Text})
     End Sub
@@ -14,7 +14,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub DoubleClickShowsTheDetailsOfTheRow()
         SelectRow("Spooler")
-        Raise(Window.listevent, "OnDoubleClick", EventArgs.Empty)
+        Raise(Window.listservices, "OnDoubleClick", EventArgs.Empty)
         Dim details As SMARTv2.description = SMARTv2.My.MyProject.Forms.description
         Assert.True(details.Visible)
         Assert.Equal("Display Name: Print Spooler", details.lbldisplayname.Text)
@@ -27,7 +27,7 @@ Public Class MainWindowTests
         Assert.Equal("Distributed by: Microsoft Corporation", details.lblauthor.Text)
 
         SelectRow("Fax")
-        Raise(Window.listevent, "OnDoubleClick", EventArgs.Empty)
+        Raise(Window.listservices, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("Dependent(s): None", details.lbldependent.Text)
         details.btnclosethis.PerformClick()
         Assert.False(details.Visible)
@@ -42,22 +42,22 @@ Public Class MainWindowTests
         Assert.Equal("Service Name: Themes", details.lblservicename.Text)
         details.Hide()
 
-        Window.listevent.SelectedItems.Clear()
+        Window.listservices.SelectedItems.Clear()
         Window.AdditionalInfoToolStripMenuItem.PerformClick()
         Assert.False(details.Visible)
     End Sub
 
     <Fact>
     Public Sub HeaderClickSortsByItsColumnAndASecondClickReversesIt()
-        Dim statuses = Function() Window.listevent.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems(2).Text).ToList()
-        Raise(Window.listevent, "OnColumnClick", New ColumnClickEventArgs(2))
+        Dim statuses = Function() Window.listservices.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems(2).Text).ToList()
+        Raise(Window.listservices, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.Equal(statuses().OrderBy(Function(s) s), statuses())
         Assert.Equal("Running", statuses().First())
-        Raise(Window.listevent, "OnColumnClick", New ColumnClickEventArgs(2))
+        Raise(Window.listservices, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.Equal("Stopped", statuses().First())
         Assert.Equal(statuses().OrderByDescending(Function(s) s), statuses())
-        Raise(Window.listevent, "OnColumnClick", New ColumnClickEventArgs(0))
-        Assert.Equal("AudioEndpointBuilder", Window.listevent.Items(0).Text)
+        Raise(Window.listservices, "OnColumnClick", New ColumnClickEventArgs(0))
+        Assert.Equal("AudioEndpointBuilder", Window.listservices.Items(0).Text)
     End Sub
 
     <Fact>

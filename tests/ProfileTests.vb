@@ -87,10 +87,10 @@ Public Class ProfileTests
         Window.DisabledToolStripMenuItem.PerformClick()
 
         Window.cbotweaks.SelectedItem = "Custom (User Defined)"
-        Assert.Equal(20, Window.listevent.Items.Count)
+        Assert.Equal(20, Window.listservices.Items.Count)
         Assert.Equal("Automatic", Row("Themes").SubItems(3).Text)
         SelectRow("Themes")
-        Raise(Window.listevent, "OnDoubleClick", EventArgs.Empty)
+        Raise(Window.listservices, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("Startup Type: Automatic", SMARTv2.My.MyProject.Forms.description.lblstartuptype.Text)
         SMARTv2.My.MyProject.Forms.description.Hide()
         Window.btnapply.PerformClick()

@@ -56,7 +56,7 @@ Public Class ServiceTests
 
     <Fact>
     Public Sub StartupItemWithNoRowSelectedShowsAnError()
-        Window.listevent.SelectedItems.Clear()
+        Window.listservices.SelectedItems.Clear()
         Window.DisabledToolStripMenuItem.PerformClick()
         Assert.Equal({"Error Changing Startup to Disabled"}, Messages)
     End Sub

@@ -77,11 +77,11 @@ Public MustInherit Class WindowTests
     End Sub
 
     Protected Shared Function Row(ByVal serviceName As String) As ListViewItem
-        Return Window.listevent.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = serviceName)
+        Return Window.listservices.Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = serviceName)
     End Function
 
     Protected Shared Sub SelectRow(ByVal serviceName As String)
-        Window.listevent.SelectedItems.Clear()
+        Window.listservices.SelectedItems.Clear()
         Row(serviceName).Selected = True
     End Sub
 
